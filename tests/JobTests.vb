@@ -1,0 +1,119 @@
+' One test a job of ../shared/JOBS.md, in a temporary home: the desktop and the application data
+' folder are pointed there, and so are Form1's public fields.
+Public Class JobTests
+    Implements IDisposable
+
+    Private ReadOnly home As String = Path.Combine(Path.GetTempPath(), "solravia-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly documents As String = Path.Combine(home, "Zaltalia Instant")
+    Private ReadOnly desktop As String = Path.Combine(home, "Desktop")
+    Private ReadOnly config As String = Path.Combine(home, ".config")
+    Private ReadOnly taskbar As String = Path.Combine(config, "Microsoft", "Internet Explorer", "Quick Launch", "User Pinned", "TaskBar")
+
+    Public Sub New()
+        Directory.CreateDirectory(desktop)
+        Directory.CreateDirectory(taskbar)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", desktop)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", config)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each form In Application.OpenForms.Cast(Of Form)().ToList()
+            form.Dispose()
+        Next
+        Directory.Delete(home, True)
+    End Sub
+
+    Private Function ShowForm1() As Form1
+        Dim form As New Form1 With {.direct = documents, .shrtcut = Path.Combine(desktop, "Zaltalia Instant")}
+        form.Show()
+        Return form
+    End Function
+
+    Private Sub Install(ParamArray files As String())
+        For Each file In files
+            Directory.CreateDirectory(Path.GetDirectoryName(file))
+            IO.File.WriteAllText(file, "")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsForm1WithItsPictureAndTheProgressBarHidden()
+        Dim form = ShowForm1()
+
+        Assert.Equal("Uninstall Zaltalia Instant", form.Text)
+        Assert.NotNull(CType(form.Controls("PictureBox1"), PictureBox).Image)
+        Assert.True(form.Controls("Button1").Visible)
+        Assert.False(form.Controls("ProgressBar1").Visible)
+    End Sub
+
+    <Fact>
+    Public Sub UninstallDeletesWhatItNamesUnpinsTheShortcutAndShowsForm2()
+        Dim desktopShortcut = Path.Combine(desktop, "Zaltalia Instant.lnk")
+        Install(Path.Combine(documents, "app.exe"), Path.Combine(documents, "saves", "one.dat"),
+                Path.Combine(desktop, "Zaltalia Instant"), desktopShortcut,
+                Path.Combine(taskbar, "Zaltalia Instant.lnk"), Path.Combine(taskbar, "Other.lnk"))
+        Dim form = ShowForm1()
+
+        CType(form.Controls("Button1"), Button).PerformClick()
+
+        Assert.False(Directory.Exists(documents))
+        Assert.False(IO.File.Exists(Path.Combine(desktop, "Zaltalia Instant")))
+        Assert.True(IO.File.Exists(desktopShortcut))
+        Assert.False(IO.File.Exists(Path.Combine(taskbar, "Zaltalia Instant.lnk")))
+        Assert.True(IO.File.Exists(Path.Combine(taskbar, "Other.lnk")))
+        Assert.True(form.IsDisposed)
+        Assert.True(Application.OpenForms.OfType(Of Form2)().Single().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub UninstallWithNothingInstalledStillShowsForm2AndUnpinsNothing()
+        Install(Path.Combine(taskbar, "Zaltalia Instant.lnk"))
+        Dim form = ShowForm1()
+
+        CType(form.Controls("Button1"), Button).PerformClick()
+
+        Assert.True(IO.File.Exists(Path.Combine(taskbar, "Zaltalia Instant.lnk")))
+        Assert.True(form.IsDisposed)
+        Assert.True(Application.OpenForms.OfType(Of Form2)().Single().Visible)
+    End Sub
+
+    ' Exit's End stops the whole process, so the built program runs as a child, clicked with xdotool.
+    <Fact>
+    Public Sub ExitAfterUninstallEndsTheProgramWithCodeZero()
+        Install(Path.Combine(documents, "app.exe"), Path.Combine(desktop, "Zaltalia Instant"))
+        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SolraVia.exe") & """") With {.UseShellExecute = False}
+        start.EnvironmentVariables("HOME") = home
+        start.EnvironmentVariables("XDG_DESKTOP_DIR") = desktop
+        start.EnvironmentVariables("XDG_CONFIG_HOME") = config
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+
+        Using program = Process.Start(start)
+            Try
+                Xdotool("search --sync --onlyvisible --name ""^Uninstall Zaltalia Instant$""")
+                ' Label1 shares the button's text; Button1 is made last, so its window is the newest.
+                Click(Xdotool("search --onlyvisible --name ""^Uninstall$""").Max())
+                Click(Xdotool("search --sync --onlyvisible --name ""^Exit$""").Max())
+                Assert.True(program.WaitForExit(30000), "the program did not end")
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
+            Assert.Equal(0, program.ExitCode)
+        End Using
+        Assert.False(Directory.Exists(documents))
+        Assert.False(IO.File.Exists(Path.Combine(desktop, "Zaltalia Instant")))
+    End Sub
+
+    Private Shared Sub Click(window As Long)
+        Xdotool($"mousemove --window {window} 10 10 click 1")
+    End Sub
+
+    Private Shared Function Xdotool(arguments As String) As Long()
+        Dim run As New ProcessStartInfo("timeout", "30 xdotool " & arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using tool = Process.Start(run)
+            Dim output = tool.StandardOutput.ReadToEnd()
+            tool.WaitForExit()
+            Assert.True(tool.ExitCode = 0, "xdotool " & arguments & " failed")
+            Return output.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CLng(id)).ToArray()
+        End Using
+    End Function
+End Class
