@@ -91,7 +91,7 @@ Public Class JobTests
             Try
                 Xdotool("search --sync --onlyvisible --name ""^Uninstall Zaltalia Instant$""")
                 ' Label1 shares the button's text; Button1 is made last, so its window is the newest.
-                Click(Xdotool("search --onlyvisible --name ""^Uninstall$""").Max())
+                Click(Xdotool("search --sync --onlyvisible --name ""^Uninstall$""").Max())
                 Click(Xdotool("search --sync --onlyvisible --name ""^Exit$""").Max())
                 Assert.True(program.WaitForExit(30000), "the program did not end")
             Finally
