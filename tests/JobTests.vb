@@ -8,6 +8,8 @@ Public Class JobTests
     Private ReadOnly desktop As String = Path.Combine(home, "Desktop")
     Private ReadOnly config As String = Path.Combine(home, ".config")
     Private ReadOnly taskbar As String = Path.Combine(config, "Microsoft", "Internet Explorer", "Quick Launch", "User Pinned", "TaskBar")
+    Private ReadOnly desktopFile As String = Path.Combine(desktop, "Zaltalia Instant")
+    Private ReadOnly pinnedShortcut As String = Path.Combine(taskbar, "Zaltalia Instant.lnk")
 
     Public Sub New()
         Directory.CreateDirectory(desktop)
@@ -24,7 +26,7 @@ Public Class JobTests
     End Sub
 
     Private Function ShowForm1() As Form1
-        Dim form As New Form1 With {.direct = documents, .shrtcut = Path.Combine(desktop, "Zaltalia Instant")}
+        Dim form As New Form1 With {.direct = documents, .shrtcut = desktopFile}
         form.Show()
         Return form
     End Function
@@ -50,16 +52,16 @@ Public Class JobTests
     Public Sub UninstallDeletesWhatItNamesUnpinsTheShortcutAndShowsForm2()
         Dim desktopShortcut = Path.Combine(desktop, "Zaltalia Instant.lnk")
         Install(Path.Combine(documents, "app.exe"), Path.Combine(documents, "saves", "one.dat"),
-                Path.Combine(desktop, "Zaltalia Instant"), desktopShortcut,
-                Path.Combine(taskbar, "Zaltalia Instant.lnk"), Path.Combine(taskbar, "Other.lnk"))
+                desktopFile, desktopShortcut,
+                pinnedShortcut, Path.Combine(taskbar, "Other.lnk"))
         Dim form = ShowForm1()
 
         CType(form.Controls("Button1"), Button).PerformClick()
 
         Assert.False(Directory.Exists(documents))
-        Assert.False(IO.File.Exists(Path.Combine(desktop, "Zaltalia Instant")))
+        Assert.False(IO.File.Exists(desktopFile))
         Assert.True(IO.File.Exists(desktopShortcut))
-        Assert.False(IO.File.Exists(Path.Combine(taskbar, "Zaltalia Instant.lnk")))
+        Assert.False(IO.File.Exists(pinnedShortcut))
         Assert.True(IO.File.Exists(Path.Combine(taskbar, "Other.lnk")))
         Assert.True(form.IsDisposed)
         Assert.True(Application.OpenForms.OfType(Of Form2)().Single().Visible)
@@ -67,12 +69,12 @@ Public Class JobTests
 
     <Fact>
     Public Sub UninstallWithNothingInstalledStillShowsForm2AndUnpinsNothing()
-        Install(Path.Combine(taskbar, "Zaltalia Instant.lnk"))
+        Install(pinnedShortcut)
         Dim form = ShowForm1()
 
         CType(form.Controls("Button1"), Button).PerformClick()
 
-        Assert.True(IO.File.Exists(Path.Combine(taskbar, "Zaltalia Instant.lnk")))
+        Assert.True(IO.File.Exists(pinnedShortcut))
         Assert.True(form.IsDisposed)
         Assert.True(Application.OpenForms.OfType(Of Form2)().Single().Visible)
     End Sub
@@ -80,7 +82,7 @@ Public Class JobTests
     ' Exit's End stops the whole process, so the built program runs as a child, clicked with xdotool.
     <Fact>
     Public Sub ExitAfterUninstallEndsTheProgramWithCodeZero()
-        Install(Path.Combine(documents, "app.exe"), Path.Combine(desktop, "Zaltalia Instant"))
+        Install(Path.Combine(documents, "app.exe"), desktopFile)
         Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SolraVia.exe") & """") With {.UseShellExecute = False}
         start.EnvironmentVariables("HOME") = home
         start.EnvironmentVariables("XDG_DESKTOP_DIR") = desktop
@@ -100,7 +102,7 @@ Public Class JobTests
             Assert.Equal(0, program.ExitCode)
         End Using
         Assert.False(Directory.Exists(documents))
-        Assert.False(IO.File.Exists(Path.Combine(desktop, "Zaltalia Instant")))
+        Assert.False(IO.File.Exists(desktopFile))
     End Sub
 
     Private Shared Sub Click(window As Long)
