@@ -12,12 +12,13 @@ Public Class Form1
 
     ''' <summary>
     ''' Deletes the documents folder and the desktop file, tries to unpin from the taskbar, then
-    ''' shows the completion form whatever happened.
+    ''' shows the completion form, or on Form1 why a deletion failed.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ProgressBar1.Visible = True
 
-        ' Any failure here is ignored, so the unpin step still runs.
+        ' A failure here is kept until the unpin step has run, then shown instead of the completion form.
+        Dim failure As Exception = Nothing
         Try
             If My.Computer.FileSystem.DirectoryExists(direct) Then
                 My.Computer.FileSystem.DeleteDirectory(direct, _
@@ -26,7 +27,8 @@ Public Class Form1
             If System.IO.File.Exists(shrtcut) Then
                 System.IO.File.Delete(shrtcut)
             End If
-        Catch
+        Catch ex As Exception
+            failure = ex
         End Try
 
 
@@ -51,6 +53,11 @@ Public Class Form1
             ShellApp = Nothing
         Catch
         End Try
+        If failure IsNot Nothing Then
+            ProgressBar1.Visible = False
+            Label2.Text = failure.Message
+            Return
+        End If
         Form2.Visible = True
         Me.Close()
     End Sub

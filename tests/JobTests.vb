@@ -79,6 +79,26 @@ Public Class JobTests
         Assert.True(Application.OpenForms.OfType(Of Form2)().Single().Visible)
     End Sub
 
+    ' A file that can't be deleted (immutable, which even root can't remove) stops the deletion.
+    <Fact>
+    Public Sub UninstallThatCannotDeleteAFileSaysSoOnForm1AndShowsNoForm2()
+        Dim stuck = Path.Combine(documents, "saves", "one.dat")
+        Install(stuck)
+        Process.Start("chattr", "+i """ & stuck & """").WaitForExit()
+        Try
+            Dim form = ShowForm1()
+
+            CType(form.Controls("Button1"), Button).PerformClick()
+
+            Assert.True(IO.File.Exists(stuck))
+            Assert.False(form.IsDisposed)
+            Assert.NotEqual("Click on uninstall to uninstall Instant from your computer.", form.Controls("Label2").Text)
+            Assert.Empty(Application.OpenForms.OfType(Of Form2)())
+        Finally
+            Process.Start("chattr", "-i """ & stuck & """").WaitForExit()
+        End Try
+    End Sub
+
     ' Exit's End stops the whole process, so the built program runs as a child, clicked with xdotool.
     <Fact>
     Public Sub ExitAfterUninstallEndsTheProgramWithCodeZero()
