@@ -129,13 +129,18 @@ Public Class JobTests
         Xdotool($"mousemove --window {window} 10 10 click 1")
     End Sub
 
+    ' A window that closes while xdotool walks the window tree makes it fail with BadWindow: it then runs again.
     Private Shared Function Xdotool(arguments As String) As Long()
-        Dim run As New ProcessStartInfo("timeout", "30 xdotool " & arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Using tool = Process.Start(run)
-            Dim output = tool.StandardOutput.ReadToEnd()
-            tool.WaitForExit()
-            Assert.True(tool.ExitCode = 0, "xdotool " & arguments & " failed")
-            Return output.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CLng(id)).ToArray()
-        End Using
+        Dim run As New ProcessStartInfo("timeout", "30 xdotool " & arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        For attempt = 1 To 3
+            Using tool = Process.Start(run)
+                Dim output = tool.StandardOutput.ReadToEnd()
+                Dim errors = tool.StandardError.ReadToEnd()
+                tool.WaitForExit()
+                If tool.ExitCode = 0 Then Return output.Split({ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) CLng(id)).ToArray()
+                Assert.True(attempt < 3 AndAlso errors.Contains("BadWindow"), "xdotool " & arguments & " failed: " & errors)
+            End Using
+        Next
+        Return Nothing
     End Function
 End Class
