@@ -39,9 +39,9 @@ Public Class Form1
             Dim location = Desktop.Self.Path + "\Zaltalia Instant.lnk"
             ' The unpin verb is only searched for when the desktop .lnk exists.
             If FSO.FileExists(location) Then
-                For Each [object] in Desktop.Items()
-                    If [object].Name = "Zaltalia Instant" then
-                        For Each verb in [object].Verbs
+                For Each item in Desktop.Items()
+                    If item.Name = "Zaltalia Instant" then
+                        For Each verb in item.Verbs
                             ' Matches the exact menu text, ampersand included, so other display
                             ' languages find no verb.
                             If verb.Name = "Unpin from Tas&kbar" Then verb.DoIt
