@@ -1,4 +1,4 @@
-' One test a job of ../shared/JOBS.md, in a temporary home: the desktop and the application data
+' One test for each job (start, uninstall, exit), in a temporary home: the desktop and the application data
 ' folder are pointed there, and so are Form1's public fields.
 Public Class JobTests
     Implements IDisposable
